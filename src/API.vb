@@ -22,8 +22,8 @@ Module API
         Dim response As String
         Dim objResponse As HttpWebResponse
         ' Verify if website is accessible
-        If Not InternetCheckConnectionA("https://api.dailymotion.com/", 1, 0) Then
-            MsgBox("Looks like https://api.dailymotion.com/ in unaccessible.", MsgBoxStyle.Exclamation)
+        If Not InternetCheckConnectionA(My.Settings.ApiUrl, 1, 0) Then
+            MsgBox("Looks like " & My.Settings.ApiUrl & " in unaccessible.", MsgBoxStyle.Exclamation)
             Return ""
         End If
 
@@ -32,7 +32,7 @@ Module API
         End If
 
         Try
-            Dim req As HttpWebRequest = WebRequest.Create("https://api.dailymotion.com/" & url)
+            Dim req As HttpWebRequest = WebRequest.Create(My.Settings.ApiUrl & url)
             req.MaximumAutomaticRedirections = 4
             With req
                 .Method = method        ' GET or POST

@@ -94,6 +94,15 @@ Namespace My
                 Me("ListVuewHeadersWidths") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://api.dailymotion.com/")>  _
+        Public ReadOnly Property ApiUrl() As String
+            Get
+                Return CType(Me("ApiUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -8,7 +8,7 @@ Namespace My
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             ' Allows at most 4 simultaneous connections to the API host.
-            Net.ServicePointManager.FindServicePoint(New Uri("https://api.dailymotion.com/")).ConnectionLimit = 4
+            Net.ServicePointManager.FindServicePoint(New Uri(My.Settings.ApiUrl)).ConnectionLimit = 4
         End Sub
 
     End Class
