@@ -314,8 +314,8 @@ Public Class Form1
 
         ToolStripProgressBar1.Visible = True
         ToolStripStatusLabel2.Text = "Downloading…"
-        ' The flag is set only in Button1_Click, so the first page of a new search clears the old
-        ' results. Later pages of the same search append to them.
+        ' The flag is set in Button1_Click and ToolStripButton1_Click, so the first page of a new
+        ' search or list clears the old results. Later pages of the same search append to them.
         If listViewТребаОчиститиПередЗавантаженнямНовихДанних = True Then
             ListView1.Items.Clear()
             завантажені_відео.Clear()
@@ -394,6 +394,7 @@ Public Class Form1
 
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.Click
         list = "what-to-watch"
+        listViewТребаОчиститиПередЗавантаженнямНовихДанних = True
         API.GetVideos()
     End Sub
 
@@ -604,7 +605,7 @@ Public Class Form1
 
     Private Sub Send_email()
         Dim a As New System.Diagnostics.ProcessStartInfo("mailto:author@mail.example")
-        System.Diagnostics.Process.Start(a)
+        Glb.OpenInBrowser(a.FileName)
         MsgBox("author@mail.example", MsgBoxStyle.Information)
     End Sub
 
