@@ -518,8 +518,9 @@ Public Class Form1
 
                 .Items.Clear()
                 For c As Integer = 0 To ЗнайденіListViewItems.Count - 1
-                    ' Copies are added, and the originals stay in ЗнайденіListViewItems.
-                    .Items.Add(ЗнайденіListViewItems(c).Clone)
+                    ' The found items themselves are added: under Mono a copy's sub-items still
+                    ' belong to the original, and its columns show blank.
+                    .Items.Add(ЗнайденіListViewItems(c))
                 Next
 
                 .ResumeLayout()
