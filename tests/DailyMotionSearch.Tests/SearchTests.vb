@@ -1,3 +1,5 @@
+Imports System.Net
+Imports System.Text
 Imports System.Threading
 Imports DailyMotionSearch.My
 
@@ -50,6 +52,27 @@ Public Class SearchTests
         message = run.Search("lighthouse")
         run.OnUi(Sub() MySettings.Default("ApiUrl") = run.ApiUrl)
         Assert.Equal("Looks like http://127.0.0.1:1/ in unaccessible.", message)
+        Assert.Equal(shown, run.Titles)
+
+        ' A reply with status 200 that holds an error object.
+        Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        Dim url As String = "http://127.0.0.1:" & DirectCast(free.LocalEndpoint, IPEndPoint).Port & "/"
+        free.Stop()
+        Using server As New HttpListener
+            server.Prefixes.Add(url)
+            server.Start()
+            server.BeginGetContext(Sub(ar)
+                                       Dim ctx As HttpListenerContext = server.EndGetContext(ar)
+                                       Dim body As Byte() = Encoding.UTF8.GetBytes("{""error"":{""code"":500,""message"":""Try again later"",""type"":""server_error""}}")
+                                       ctx.Response.OutputStream.Write(body, 0, body.Length)
+                                       ctx.Response.Close()
+                                   End Sub, Nothing)
+            run.OnUi(Sub() MySettings.Default("ApiUrl") = url)
+            message = run.Search("lighthouse")
+            run.OnUi(Sub() MySettings.Default("ApiUrl") = run.ApiUrl)
+        End Using
+        Assert.Equal("""Try again later""", message)
         Assert.Equal(shown, run.Titles)
 
         ' A blank search box does nothing.
