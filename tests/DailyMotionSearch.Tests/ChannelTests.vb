@@ -1,10 +1,4 @@
-<Collection("Program")>
-Public Class ChannelTests
-    Private ReadOnly run As ProgramRun
-
-    Public Sub New(ByVal run As ProgramRun)
-        Me.run = run
-    End Sub
+Partial Public Class JobTests
 
     Private Function Channels() As List(Of String)
         Return run.Rows.Select(Function(r) r(2)).Distinct.ToList

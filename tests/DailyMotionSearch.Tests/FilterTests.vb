@@ -1,10 +1,4 @@
-<Collection("Program")>
-Public Class FilterTests
-    Private ReadOnly run As ProgramRun
-
-    Public Sub New(ByVal run As ProgramRun)
-        Me.run = run
-    End Sub
+Partial Public Class JobTests
 
     ''' <summary>The titles that a search for "the" lists after change; undo puts the filter back.</summary>
     Private Function Found(ByVal change As Action, ByVal undo As Action) As List(Of String)

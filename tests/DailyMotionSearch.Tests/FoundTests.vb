@@ -1,10 +1,4 @@
-<Collection("Program")>
-Public Class FoundTests
-    Private ReadOnly run As ProgramRun
-
-    Public Sub New(ByVal run As ProgramRun)
-        Me.run = run
-    End Sub
+Partial Public Class JobTests
 
     Private Sub Type(ByVal text As String, ByVal key As Keys)
         run.OnUi(Sub() run.Form.TextBoxFilter.Text = text)

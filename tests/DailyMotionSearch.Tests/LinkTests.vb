@@ -1,10 +1,4 @@
-<Collection("Program")>
-Public Class LinkTests
-    Private ReadOnly run As ProgramRun
-
-    Public Sub New(ByVal run As ProgramRun)
-        Me.run = run
-    End Sub
+Partial Public Class JobTests
 
     <Fact>
     Public Sub EnterDoubleClickAndCopyHandOnTheVideosLink()

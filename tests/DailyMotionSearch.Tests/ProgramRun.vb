@@ -161,7 +161,12 @@ Public Class ProgramRun
     End Sub
 End Class
 
-<CollectionDefinition("Program")>
-Public Class ProgramCollection
-    Implements ICollectionFixture(Of ProgramRun)
+''' <summary>The jobs' tests, a few jobs a file, all against one run of the program.</summary>
+Partial Public Class JobTests
+    Implements IClassFixture(Of ProgramRun)
+    Private ReadOnly run As ProgramRun
+
+    Public Sub New(ByVal run As ProgramRun)
+        Me.run = run
+    End Sub
 End Class

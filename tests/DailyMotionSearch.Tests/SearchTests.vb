@@ -3,13 +3,7 @@ Imports System.Text
 Imports System.Threading
 Imports DailyMotionSearch.My
 
-<Collection("Program")>
-Public Class SearchTests
-    Private ReadOnly run As ProgramRun
-
-    Public Sub New(ByVal run As ProgramRun)
-        Me.run = run
-    End Sub
+Partial Public Class JobTests
 
     <Fact>
     Public Sub SearchListsEveryPageAndANewSearchReplacesIt()

@@ -1,10 +1,4 @@
-<Collection("Program")>
-Public Class SortTests
-    Private ReadOnly run As ProgramRun
-
-    Public Sub New(ByVal run As ProgramRun)
-        Me.run = run
-    End Sub
+Partial Public Class JobTests
 
     Private Function CreatedDates() As List(Of Date)
         Return run.OnUi(Function() run.Form.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) run.Form.ОтриматиДатуСтворенняАбоПублікації(i.Tag.ToString, "c")).ToList)

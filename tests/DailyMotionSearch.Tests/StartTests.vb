@@ -1,12 +1,6 @@
 Imports System.Net
 
-<Collection("Program")>
-Public Class StartTests
-    Private ReadOnly run As ProgramRun
-
-    Public Sub New(ByVal run As ProgramRun)
-        Me.run = run
-    End Sub
+Partial Public Class JobTests
 
     <Fact>
     Public Sub StartsWithItsMainWindow()

@@ -1,12 +1,6 @@
 Imports DailyMotionSearch.My
 
-<Collection("Program")>
-Public Class WindowTests
-    Private ReadOnly run As ProgramRun
-
-    Public Sub New(ByVal run As ProgramRun)
-        Me.run = run
-    End Sub
+Partial Public Class JobTests
 
     ''' <summary>Closes the program, reads back what it saved on exit, and starts it again.</summary>
     Private Sub Restart()
