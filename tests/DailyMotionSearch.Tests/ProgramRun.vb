@@ -22,6 +22,7 @@ Public Class ProgramRun
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "dms-tests-" & Process.GetCurrentProcess.Id)
     Private ReadOnly stub As Process
     Public ReadOnly ApiUrl As String
+    Private ReadOnly worker As ComponentModel.BackgroundWorker = GetType(Form1).Assembly.GetType("DailyMotionSearch.API").GetProperty("bgw", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
     Public Form As Form1
 
     Public Sub New()
@@ -95,7 +96,14 @@ Public Class ProgramRun
         Dim text As String = Nothing
         For i As Integer = 1 To 600
             If listed.Wait(50) Then Return Nothing
-            If messages.TryTake(text, 50) Then Return text
+            If messages.TryTake(text, 50) Then
+                ' A box that the request's worker thread showed closes on that thread; the next step
+                ' waits until the worker is done with it, or their window calls can cross.
+                While OnUi(Function() worker.IsBusy)
+                    Thread.Sleep(20)
+                End While
+                Return text
+            End If
         Next
         Throw New TimeoutException("neither results nor a message")
     End Function
