@@ -154,7 +154,13 @@ Public Class ProgramRun
     End Function
 
     Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
-        For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+        Dim boxes As List(Of Form)
+        Try
+            boxes = Application.OpenForms.Cast(Of Form).ToList()
+        Catch ex As InvalidOperationException
+            Return ' A worker thread was adding its box; the next tick sees it.
+        End Try
+        For Each box As Form In boxes
             If box.GetType.Name <> "MessageBoxForm" OrElse Not closedBoxes.Add(box) Then Continue For
             messages.Add(CStr(box.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
             box.BeginInvoke(New Action(AddressOf box.Close))

@@ -37,14 +37,21 @@ Partial Public Class JobTests
         Assert.Equal(shown, run.Titles)
 
         run.OnUi(Sub() run.Form.LanguagesToolStripTextBox.Text = "english")
-        Dim message As String = run.Search("lighthouse")
-        run.OnUi(Sub() run.Form.LanguagesToolStripTextBox.Text = "")
+        Dim message As String
+        Try
+            message = run.Search("lighthouse")
+        Finally
+            run.OnUi(Sub() run.Form.LanguagesToolStripTextBox.Text = "")
+        End Try
         Assert.StartsWith("""Invalid language code: english""" & vbNewLine, message)
         Assert.Equal(shown, run.Titles)
 
         run.OnUi(Sub() MySettings.Default("ApiUrl") = "http://127.0.0.1:1/")
-        message = run.Search("lighthouse")
-        run.OnUi(Sub() MySettings.Default("ApiUrl") = run.ApiUrl)
+        Try
+            message = run.Search("lighthouse")
+        Finally
+            run.OnUi(Sub() MySettings.Default("ApiUrl") = run.ApiUrl)
+        End Try
         Assert.Equal("Looks like http://127.0.0.1:1/ in unaccessible.", message)
         Assert.Equal(shown, run.Titles)
 
@@ -63,8 +70,11 @@ Partial Public Class JobTests
                                        ctx.Response.Close()
                                    End Sub, Nothing)
             run.OnUi(Sub() MySettings.Default("ApiUrl") = url)
-            message = run.Search("lighthouse")
-            run.OnUi(Sub() MySettings.Default("ApiUrl") = run.ApiUrl)
+            Try
+                message = run.Search("lighthouse")
+            Finally
+                run.OnUi(Sub() MySettings.Default("ApiUrl") = run.ApiUrl)
+            End Try
         End Using
         Assert.Equal("""Try again later""", message)
         Assert.Equal(shown, run.Titles)
