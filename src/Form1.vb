@@ -75,6 +75,8 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
+        ' Mono sizes a ToolStripTextBox to its text and drops the designed width; this keeps it.
+        LanguagesToolStripTextBox.TextBox.MinimumSize = New Size(132, 0)
         ToolStrip1.Items.Add(New ToolStripLabel("Before"))
 
         With dt_before

@@ -47,6 +47,7 @@ Partial Public Class JobTests
         Assert.All(run.Rows, Sub(r) Assert.Contains("retro", r(3).Split(","c)))
         Found(Sub() f.TextBoxUsers.Text = "harbourlens", Sub() f.TextBoxUsers.Text = "")
         Assert.All(run.Rows, Sub(r) Assert.Equal("harbourlens", r(1)))
+        Assert.True(run.OnUi(Function() f.LanguagesToolStripTextBox.Width) >= 100)
         Found(Sub() f.LanguagesToolStripTextBox.Text = "fr,de", Sub() f.LanguagesToolStripTextBox.Text = "")
         Assert.All(run.Rows, Sub(r) Assert.Contains(r(6), {"FR", "DE"}))
 
