@@ -433,10 +433,11 @@ Public Class Form1
 
 
     Private Sub ОчиститиПошук()
-        ' The full list is rebuilt only when a filter had matched something. Otherwise the list
-        ' already shows everything.
+        ' The full list is rebuilt only when a filter was applied since the last reset: a filter
+        ' that matches nothing leaves the earlier matches shown. Otherwise the list already shows
+        ' everything.
         If IsNothing(ЗнайденіListViewItems) Then Exit Sub 'Nothing
-        If ЗнайденіListViewItems.Count <= 0 Then Exit Sub 'Empty
+        If ЗнайденіListViewItems.Count <= 0 AndAlso String.IsNullOrEmpty(текст_який_шукали_попереднього_разу) Then Exit Sub 'Empty
 
         текст_який_шукали_попереднього_разу = String.Empty
 

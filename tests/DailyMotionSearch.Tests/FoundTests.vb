@@ -16,7 +16,10 @@ Partial Public Class JobTests
         Assert.Equal({"Fox cubs playing in the garden", "Harbour seals at low tide"}, run.Titles.OrderBy(Function(t) t))
         Type("kitchenfox", Keys.X)
         Assert.All(run.Rows, Sub(r) Assert.Equal("kitchenfox", r(1)))
-        Type("kitchenfox", Keys.Escape)
+        ' Extra typing that matches nothing leaves the list as it was; Esc still restores it all.
+        Type("kitchenfoxes", Keys.S)
+        Assert.All(run.Rows, Sub(r) Assert.Equal("kitchenfox", r(1)))
+        Type("kitchenfoxes", Keys.Escape)
         Assert.Equal("", run.OnUi(Function() run.Form.TextBoxFilter.Text))
         Assert.Equal(all, run.Titles.OrderBy(Function(t) t))
 
