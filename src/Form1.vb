@@ -248,14 +248,14 @@ Public Class Form1
         If String.IsNullOrEmpty(Trim(TextBox1.Text)) = True Then Exit Sub
 
         If dt_before.Checked = True Then
-            ' This is seconds since 1970-01-01 UTC, taken from the picker's local time. For
-            ' example, 1970-01-02 00:00 UTC gives "86400".
-            created_before = CType((dt_before.Value.ToUniversalTime - New System.DateTime(1970, 1, 1, 0, 0, 0)).TotalSeconds, String)
+            ' This is whole seconds since 1970-01-01 UTC, taken from the picker's local time, so no
+            ' fraction or decimal comma is sent. For example, 1970-01-02 00:00:00.5 UTC gives "86400".
+            created_before = CType(Math.Floor((dt_before.Value.ToUniversalTime - New System.DateTime(1970, 1, 1, 0, 0, 0)).TotalSeconds), String)
         Else
             created_before = String.Empty
         End If
         If dt_after.Checked = True Then
-            created_after = CType((dt_after.Value.ToUniversalTime - New System.DateTime(1970, 1, 1, 0, 0, 0)).TotalSeconds, String)
+            created_after = CType(Math.Floor((dt_after.Value.ToUniversalTime - New System.DateTime(1970, 1, 1, 0, 0, 0)).TotalSeconds), String)
         Else
             created_after = String.Empty
         End If

@@ -52,11 +52,19 @@ Partial Public Class JobTests
         Assert.All(run.Rows, Sub(r) Assert.Contains(r(6), {"FR", "DE"}))
 
         Dim before As DateTimePicker = run.OnUi(Function() f.ToolStrip1.Items.OfType(Of ToolStripControlHost).Select(Function(h) h.Control).OfType(Of DateTimePicker).First)
-        Dim limit As New Date(2018, 1, 1)
-        Dim titles As List(Of String) = Found(Sub()
-                                                  before.Checked = True
-                                                  before.Value = limit
-                                              End Sub, Sub() before.Checked = False)
+        ' Milliseconds, and a locale with a decimal comma; the culture flows into the UI calls.
+        Dim limit As New Date(2018, 1, 1, 0, 0, 0, 500)
+        Dim culture As Globalization.CultureInfo = Globalization.CultureInfo.CurrentCulture
+        Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Dim titles As List(Of String)
+        Try
+            titles = Found(Sub()
+                               before.Checked = True
+                               before.Value = limit
+                           End Sub, Sub() before.Checked = False)
+        Finally
+            Globalization.CultureInfo.CurrentCulture = culture
+        End Try
         Assert.NotEmpty(titles)
         Assert.All(run.OnUi(Function() f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) f.ОтриматиДатуСтворенняАбоПублікації(i.Tag.ToString, "c")).ToList),
                    Sub(d) Assert.True(d < limit))
