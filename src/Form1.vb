@@ -641,8 +641,10 @@ Public Class Form1
             l.Add(ListView1.Columns(c).Width)
         Next c
         My.Settings.ListVuewHeadersWidths = l
-        My.Settings.WindowLocation = Me.Location
-        My.Settings.WindowSize = Me.Size
+        ' A minimized window's own bounds are those of its icon, so its normal bounds are kept.
+        Dim b As Rectangle = If(Me.WindowState = FormWindowState.Minimized, Me.RestoreBounds, Me.Bounds)
+        My.Settings.WindowLocation = b.Location
+        My.Settings.WindowSize = b.Size
         ' A minimized state is not stored, so the window never reopens minimized.
         If Me.WindowState <> FormWindowState.Minimized Then My.Settings.WindowState = Me.WindowState
     End Sub
