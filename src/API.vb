@@ -49,18 +49,22 @@ Module API
 
             If Not ex.Response Is Nothing Then
                 Dim errResp As String = New StreamReader(ex.Response.GetResponseStream(), Encoding.UTF8).ReadToEnd()
+                ex.Response.Close()
 
                 If Not String.IsNullOrEmpty(errResp) Then
                     ' Check if there is acual error message from the server e.g.: "^{"error":{*"message":"Expected a number here: num_results" ...}}"
                     Dim matchMessages As Match = Regex.Match(errResp, "^{""error"":{")
-                    ' An error body without a "message" field shows nothing, and the function
-                    ' returns an empty result.
+                    ' An error object without a "message" field shows nothing, and the function
+                    ' returns an empty result. Any other body, such as a gateway's HTML page, shows
+                    ' the HTTP error.
                     If matchMessages.Success Then
                         ' Extract the actual error message
                         Dim matchMessage As Match = Regex.Match(errResp, """message"":""(.*?)""")
                         If matchMessage.Success Then
                             MsgBox(matchMessage.Value.Replace("""message"":", String.Empty).Replace("\/", "/") & vbNewLine & ex.Message, MsgBoxStyle.Critical)
                         End If
+                    Else
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
                     End If
                 Else
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
