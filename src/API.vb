@@ -190,7 +190,7 @@ Module API
         If String.IsNullOrEmpty(BackgroundArgument.response) Then
             Return
         End If
-        Form1.ЗаповнитиПерелікВідео(CType(e.Result, Glb.bgwarg))
+        Form1.ЗаповнитиПерелікВідео(BackgroundArgument)
     End Sub
 
 #End Region

@@ -237,7 +237,7 @@ Public Class Form1
     ''' <summary>
     ''' Matches the page parameter so the next page's URL can be built from the current one.
     ''' </summary>
-    Private rg As Object = New Regex("&page=\d+")
+    Private rg As New Regex("&page=\d+")
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
 
         ' Enter reaches here through AcceptButton. While a menu is open, Enter belongs to the menu
@@ -472,7 +472,7 @@ Public Class Form1
         ' Repeating the same text skips the rebuild, so key releases that don't change the text
         ' cost nothing.
         If String.IsNullOrEmpty(текст_який_шукали_попереднього_разу) = False AndAlso f = текст_який_шукали_попереднього_разу Then Exit Sub
-        текст_який_шукали_попереднього_разу = CType(f.Clone, String)
+        текст_який_шукали_попереднього_разу = f
 
         ЗнайденіListViewItems = New List(Of ListViewItem)
 
@@ -608,8 +608,7 @@ Public Class Form1
     End Sub
 
     Private Sub Send_email()
-        Dim a As New System.Diagnostics.ProcessStartInfo("mailto:author@mail.example")
-        Glb.OpenInBrowser(a.FileName)
+        Glb.OpenInBrowser("mailto:author@mail.example")
         MsgBox("author@mail.example", MsgBoxStyle.Information)
     End Sub
 
