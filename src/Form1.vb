@@ -180,7 +180,7 @@ Public Class Form1
     ''' The Tag holds the flag name. The Contains check keeps duplicates out, and Remove does
     ''' nothing when the name is absent.
     ''' </summary>
-    Private Sub CheckBox10_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox13.Click, CheckBox11.Click, CheckBox9.Click, CheckBox8.Click, CheckBox7.Click, CheckBox6.Click, CheckBox5.Click, CheckBox4.Click, CheckBox3.Click, CheckBox2.Click, CheckBox16.Click, CheckBox15.Click, CheckBox14.Click, CheckBox12.Click, CheckBox10.Click, CheckBox1.Click, CheckBox17.Click
+    Private Sub VideoFlagCheckBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox13.Click, CheckBox11.Click, CheckBox9.Click, CheckBox8.Click, CheckBox7.Click, CheckBox6.Click, CheckBox5.Click, CheckBox4.Click, CheckBox3.Click, CheckBox2.Click, CheckBox16.Click, CheckBox15.Click, CheckBox14.Click, CheckBox12.Click, CheckBox10.Click, CheckBox1.Click, CheckBox17.Click
         Dim v As String = DirectCast(sender, CheckBox).Tag.ToString
         If DirectCast(sender, CheckBox).Checked = True Then
             If video_flags.Contains(v) = False Then video_flags.Add(v)
@@ -198,7 +198,7 @@ Public Class Form1
         sort = s.Tag.ToString
     End Sub
 
-    Private Sub LiveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LiveToolStripMenuItem.Click, VodToolStripMenuItem.Click
+    Private Sub ModeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LiveToolStripMenuItem.Click, VodToolStripMenuItem.Click
         Dim s As ToolStripMenuItem = DirectCast(sender, ToolStripMenuItem)
         UncheckToolStripMenuItemGroup(s)
 
@@ -213,14 +213,14 @@ Public Class Form1
         is_created_for_kids = s.Tag.ToString
     End Sub
 
-    Private Sub NoToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NoToolStripMenuItem1.Click, YesToolStripMenuItem1.Click
+    Private Sub ExplicitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NoToolStripMenuItem1.Click, YesToolStripMenuItem1.Click
         Dim s As ToolStripMenuItem = DirectCast(sender, ToolStripMenuItem)
         UncheckToolStripMenuItemGroup(s)
         If s.Checked = False Then explicit = "" : Exit Sub
         explicit = s.Tag.ToString
     End Sub
 
-    Private Sub NoToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NoToolStripMenuItem2.Click, YesToolStripMenuItem2.Click
+    Private Sub AvailabilityToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NoToolStripMenuItem2.Click, YesToolStripMenuItem2.Click
         Dim s As ToolStripMenuItem = DirectCast(sender, ToolStripMenuItem)
         UncheckToolStripMenuItemGroup(s)
         If s.Checked = False Then availability = "" : Exit Sub
@@ -237,12 +237,12 @@ Public Class Form1
     ''' <summary>
     ''' Matches the page parameter so the next page's URL can be built from the current one.
     ''' </summary>
-    Private rg As New Regex("&page=\d+")
+    Private page_regex As New Regex("&page=\d+")
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
 
         ' Enter reaches here through AcceptButton. While a menu is open, Enter belongs to the menu
         ' item.
-        If drop_down_o = True Then Exit Sub
+        If drop_down_open = True Then Exit Sub
         ' In the list, Enter opens the selected video through ListView1_KeyUp instead.
         If ListView1.Focused = True Then Exit Sub 'якщо ми знаходимося у списку і натискаємо на Ентер то не відбуваємося
         If String.IsNullOrEmpty(Trim(TextBox1.Text)) = True Then Exit Sub
@@ -268,7 +268,7 @@ Public Class Form1
         API.GetVideos()
 
     End Sub
-    Private drop_down_o As Boolean 'позначає що у нас вече влдкритий листингом це для того щоб клавіша Enter не задіяна у пошуку позаяк вона задіяна поточному елементе меню 
+    Private drop_down_open As Boolean 'позначає що у нас вече влдкритий листингом це для того щоб клавіша Enter не задіяна у пошуку позаяк вона задіяна поточному елементе меню 
 
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
         search = Trim(DirectCast(sender, TextBox).Text)
@@ -327,12 +327,12 @@ Public Class Form1
         завантажені_відео.AddRange(o.list)
         'чи потрібно ще щось завантажувати
         If o.has_more = True Then
-            If Not rg.Match(d.url).Success Then
+            If Not page_regex.Match(d.url).Success Then
                 ' The page parameter is appended when the URL has none and renumbered when it has
                 ' one. For example, with o.page = 2, "...&page=2" becomes "...&page=3".
                 d.url = d.url + "&page=" + CType(o.page + 1UI, String)
             Else
-                d.url = rg.Replace(d.url, "&page=" + CType(o.page + 1UI, String))
+                d.url = page_regex.Replace(d.url, "&page=" + CType(o.page + 1UI, String))
             End If
             API.GetVideos(d.url)
             ' Nothing is drawn until the last page arrives. Each page only adds to
@@ -537,7 +537,7 @@ Public Class Form1
     ''' Pass "c" for the creation time or "u" for the upload time. Any other value, or an unknown
     ''' id, returns DateTime.MinValue.
     ''' </summary>
-    Friend Function ОтриматиДатуСтворенняАбоПублікації(ByVal id As String, ByVal dt As String) As DateTime 'dt = с АбоР
+    Friend Function ОтриматиДатуСтворенняАбоПублікації(ByVal id As String, ByVal dt As String) As DateTime 'dt = "c" або "u"
         Dim d As DateTime = DateTime.MinValue
         For c As Integer = 0 To завантажені_відео.Count - 1
             If завантажені_відео(c).id = id Then
@@ -595,16 +595,16 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Opening any of these menus sets drop_down_o, which Button1_Click checks.
+    ''' Opening any of these menus sets drop_down_open, which Button1_Click checks.
     ''' </summary>
-    Private Sub IsCreatedForKidsToolStripMenuItem_DropDownOpened(ByVal sender As Object, ByVal e As EventArgs) Handles ChannelsToolStripMenuItem.DropDownOpened, AvailabilityToolStripMenuItem.DropDownOpened, SortToolStripMenuItem.DropDownOpened, ToolStripMenuItem1.DropDownOpened, IsCreatedForKidsToolStripMenuItem.DropDownOpened, ExplicitToolStripMenuItem.DropDownOpened
-        drop_down_o = True
+    Private Sub MenuToolStripMenuItem_DropDownOpened(ByVal sender As Object, ByVal e As EventArgs) Handles ChannelsToolStripMenuItem.DropDownOpened, AvailabilityToolStripMenuItem.DropDownOpened, SortToolStripMenuItem.DropDownOpened, ToolStripMenuItem1.DropDownOpened, IsCreatedForKidsToolStripMenuItem.DropDownOpened, ExplicitToolStripMenuItem.DropDownOpened
+        drop_down_open = True
     End Sub
     ''' <summary>
     ''' Closing the menu lets Enter start a search again.
     ''' </summary>
-    Private Sub AvailabilityToolStripMenuItem_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles AvailabilityToolStripMenuItem.DropDownClosed, SortToolStripMenuItem.DropDownClosed, ToolStripMenuItem1.DropDownClosed, IsCreatedForKidsToolStripMenuItem.DropDownClosed, ExplicitToolStripMenuItem.DropDownClosed, ChannelsToolStripMenuItem.DropDownClosed
-        drop_down_o = False
+    Private Sub MenuToolStripMenuItem_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles AvailabilityToolStripMenuItem.DropDownClosed, SortToolStripMenuItem.DropDownClosed, ToolStripMenuItem1.DropDownClosed, IsCreatedForKidsToolStripMenuItem.DropDownClosed, ExplicitToolStripMenuItem.DropDownClosed, ChannelsToolStripMenuItem.DropDownClosed
+        drop_down_open = False
     End Sub
 
     Private Sub Send_email()
